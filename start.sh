@@ -9,6 +9,7 @@ mariadb < db/schema.sql
 mkdir -p obj
 pkill -f fastcgi-mono-server4 || true
 nginx -p "$PWD" -c nginx.conf -s stop 2>/dev/null || true
-MONO_IOMAP=all nohup fastcgi-mono-server4 /applications=/:"$PWD/src" /socket=tcp:127.0.0.1:9000 > obj/fastcgi.log 2>&1 &
+nohup fastcgi-mono-server4 /applications=/:"$PWD/src" /socket=tcp:127.0.0.1:9000 > obj/fastcgi.log 2>&1 &
 nginx -p "$PWD" -c nginx.conf
+for i in $(seq 60); do curl -sf -o /dev/null http://127.0.0.1:8080/App_Themes/stylesheet-8000.css && break; sleep 1; done
 echo "Example: http://127.0.0.1:8080/example/open.ashx?SecurityGroupID=2&MemberType=Security%20Group&SecurityGroupName=Help%20Desk"
