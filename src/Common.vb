@@ -7,7 +7,7 @@ Namespace Passwordstate
         Public Shared Sub QuerySessionStatus(ByVal pageUrl As String)
 
             Dim context As HttpContext = HttpContext.Current
-            If context.Session Is Nothing OrElse context.Session.IsNewSession Then
+            If context.Session.IsNewSession Then
                 context.Response.Clear()
                 context.Response.StatusCode = 403
                 context.Response.Write("Your session for " + HttpUtility.HtmlEncode(pageUrl) + " has expired.")
