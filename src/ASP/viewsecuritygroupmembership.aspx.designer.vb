@@ -138,10 +138,8 @@ Namespace ASP
             SecurityGroupMembers = listBox
             listBox.ApplyStyleSheetSkin(Me)
             listBox.ID = "SecurityGroupMembers"
-            Dim size As New Unit(300.0, UnitType.Pixel)
-            listBox.Height = size
-            size = New Unit(100.0, UnitType.Percentage)
-            listBox.Width = size
+            listBox.Height = New Unit(300.0, UnitType.Pixel)
+            listBox.Width = New Unit(100.0, UnitType.Percentage)
             listBox.Skin = "Metro"
             listBox.SelectionMode = ListBoxSelectionMode.Multiple
             listBox.Sort = RadListBoxSort.Ascending
@@ -172,10 +170,8 @@ Namespace ASP
             Dim listBox As RadListBox
             Dim button As LinkButton
             Dim parser As IParserAccessor
-            Dim size As New Unit(100.0, UnitType.Percentage)
-            panel.Width = size
-            size = New Unit(100.0, UnitType.Percentage)
-            panel.Height = size
+            panel.Width = New Unit(100.0, UnitType.Percentage)
+            panel.Height = New Unit(100.0, UnitType.Percentage)
             panel.CssClass = "mainPanel"
             parser = panel
             parser.AddParsedSubObject(New LiteralControl(vbCrLf & "        <div id=""innerPageContainer"" class=""innerPageContainer"">" & vbCrLf & "     <div id=""paddingContainer"" class=""paddingContainer"">" & vbCrLf & "    <div class=""title"">"))
