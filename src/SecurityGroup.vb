@@ -1,5 +1,3 @@
-Imports MySqlConnector
-
 Namespace PasswordResetPortal
 
     Public Class SecurityGroup
